@@ -379,6 +379,74 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
+    ''' 座標変換（経度・緯度から倍率別の地図上の点へ）
+    ''' </summary>
+    ''' <param name="Ratio"></param>
+    ''' <remarks>点の並びは「経度 緯度 経度 緯度 …」の空白区切り</remarks>
+    Private Sub LineData_Change(ByVal Ratio As Integer)
+        Dim intCnt As Integer
+
+        For intCnt = 0 To Line.Length - 1
+            AllLineData(Ratio).Add(ToPoints(Line(intCnt), Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
+        For intCnt = 0 To Lrr.Length - 1
+            AllLrrData(Ratio).Add(ToPoints(Lrr(intCnt), Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
+        For intCnt = 0 To Lst.Length - 1
+            AllLstData(Ratio).Add(ToPoints(Lst(intCnt), Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
+        For intCnt = 0 To St_X.Length - 1
+            AllStData(Ratio).Add(ToPoint(CSng(St_X(intCnt)), CSng(St_Y(intCnt)), Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
+        For intCnt = 0 To Road.Length - 1
+            AllRoadData(Ratio).Add(ToPoints(Road(intCnt), Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
+
+        ' 目標は Data_Init と同じ DataView の行順に置く。座標のない場所も枠を残し、地図の外に置く
+        Dim DV As DataView = CType(Me.Tag, DataTable).DefaultView
+        For intCnt = 0 To DV.Count - 1
+            If IsDBNull(DV(intCnt)("経度")) OrElse IsDBNull(DV(intCnt)("緯度")) Then
+                AllTargetData(Ratio).Add(New Point(-BASE_WH, -BASE_WH))
+            Else
+                AllTargetData(Ratio).Add(ToPoint(CSng(DV(intCnt)("経度")), CSng(DV(intCnt)("緯度")), Ratio))
+            End If
+        Next
+
+        Calc_Point(Ratio) = True
+
+    End Sub
+
+    ''' <summary>
+    ''' 点列変換
+    ''' </summary>
+    Private Function ToPoints(ByVal Data As String, ByVal Ratio As Integer) As Point()
+        Dim Values As String() = Data.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim Points(Values.Length \ 2 - 1) As Point
+        For intCnt As Integer = 0 To Points.Length - 1
+            Points(intCnt) = ToPoint(CSng(Values(intCnt * 2)), CSng(Values(intCnt * 2 + 1)), Ratio)
+        Next
+        Return Points
+    End Function
+
+    ''' <summary>
+    ''' 点変換（X1, Y1 が左上、EW_Width × NS_Height 度が BASE_WH × Ratio ピクセル四方）
+    ''' </summary>
+    Private Function ToPoint(ByVal X As Single, ByVal Y As Single, ByVal Ratio As Integer) As Point
+        Return New Point(CInt((X - X1) / EW_Width * BASE_WH * Ratio), _
+                         CInt((Y1 - Y) / NS_Height * BASE_WH * Ratio))
+    End Function
+
+    ''' <summary>
     ''' 駅名作成
     ''' </summary>
     ''' <remarks></remarks>
@@ -621,6 +689,20 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
+    ''' 地図移動開始
+    ''' </summary>
+    ''' <param name="sender"></param>
+    ''' <param name="e"></param>
+    ''' <remarks></remarks>
+    Private Sub picMap_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            ' 押した点を押したコントロール自身の座標で覚える
+            IsDragging = True
+            DiffPoint = e.Location
+        End If
+    End Sub
+
+    ''' <summary>
     ''' 地図移動終了
     ''' </summary>
     ''' <param name="sender"></param>
@@ -652,6 +734,13 @@ Partial Public Class frmMain
 
 #Region "見出し"
     
+    Private Sub lblStation_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            IsDragging = True
+            DiffPoint = e.Location
+        End If
+    End Sub
+
     Private Sub lblStation_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then
             IsDragging = False
