@@ -41,6 +41,36 @@ Friend Module TestHelper
     End Sub
 
     ''' <summary>
+    ''' 登録済みの場所（都道府県を指定しなければジャンルの全件）
+    ''' </summary>
+    Public Function Places(ByVal Junle As Integer, Optional ByVal Pref As Integer = 0) As DataTable
+        Dim Dt As New DataTable
+        Using Da As New SqliteDataAdapter("SELECT * FROM データ WHERE ジャンル = " & Junle & If(Pref = 0, "", " AND 都道府県 = " & Pref) & " ORDER BY No．", "Data Source=" & MDB_FILE)
+            Da.Fill(Dt)
+        End Using
+        Return Dt
+    End Function
+
+    ''' <summary>
+    ''' 条件が満たされるまで画面の処理を進める
+    ''' </summary>
+    Public Sub Pump(ByVal Done As Func(Of Boolean))
+        Dim Limit As DateTime = DateTime.Now.AddSeconds(20)
+        Do Until Done() OrElse DateTime.Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(Done(), "画面が時間内に応えませんでした")
+    End Sub
+
+    ''' <summary>
+    ''' 利用者の操作と同じイベントを起こす（OnClick, OnMouseDown など）
+    ''' </summary>
+    Public Sub Raise(ByVal Target As Control, ByVal Method As String, Optional ByVal e As EventArgs = Nothing)
+        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
     ''' 非公開フィールドの値
     ''' </summary>
     Public Function Field(ByVal Target As Object, ByVal Name As String) As Object
@@ -63,6 +93,7 @@ Friend Class Modal
                 Dim Found As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible AndAlso Match(F))
                 If Found Is Nothing Then Return
                 Tm.Stop()
+                Timers.Remove(Tm)
                 Application.DoEvents()
                 Try
                     Check(Found)
@@ -91,12 +122,14 @@ Friend Class Modal
     End Sub
 
     Public Shared Sub Verify()
+        Dim Waiting As Integer = Timers.Count
         For Each Tm As Timer In Timers
             Tm.Dispose()
         Next
         Timers.Clear()
         Dim ex As Exception = Failure
         Failure = Nothing
+        If Waiting > 0 Then Throw New Exception("待っていた画面が開きませんでした")
         If ex IsNot Nothing Then Throw New Exception("モーダル画面の確認に失敗", ex)
     End Sub
 End Class
