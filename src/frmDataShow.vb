@@ -337,9 +337,10 @@ Public Class frmDataShow
 
         Num = dgvMain.CurrentRow.Index
 
-        ' Removing a row of the bound grid marks its DataRow as Deleted. The database row is
-        ' deleted only when changes are saved at closing.
-        dgvMain.Rows.RemoveAt(Num)
+        ' Deleting the bound row's view marks its DataRow as Deleted, as the grid's RemoveAt does on
+        ' Windows (Mono's RemoveAt leaves the data source as it is). The database row is deleted
+        ' only when changes are saved at closing.
+        CType(dgvMain.Rows(Num).DataBoundItem, DataRowView).Delete()
         ActiveData_Show()
 
     End Sub

@@ -24,21 +24,41 @@ Friend Module TestHelper
     End Sub
 
     ''' <summary>
-    ''' 場所を1件登録する（到達日が Nothing なら未到達）
+    ''' SQL を値つきで実行する
     ''' </summary>
-    Public Sub AddPlace(ByVal Junle As Integer, ByVal No As Integer, ByVal Name As String, ByVal Pref As Integer, _
-                        Optional ByVal ArriveDate As Object = Nothing, Optional ByVal Y As Object = Nothing, Optional ByVal X As Object = Nothing)
+    Public Sub Exec(ByVal Sql As String, ByVal ParamArray Values As Object())
         Using Cn As New SqliteConnection("Data Source=" & MDB_FILE)
             Cn.Open()
             Using Cmd As SqliteCommand = Cn.CreateCommand()
-                Cmd.CommandText = "INSERT INTO データ (ジャンル, No．, 名称, 都道府県, 到達, 到達日, 緯度, 経度) VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
-                For Each Value As Object In New Object() {Junle, No, Name, Pref, ArriveDate IsNot Nothing, If(ArriveDate, DBNull.Value), If(Y, DBNull.Value), If(X, DBNull.Value)}
+                Cmd.CommandText = Sql
+                For Each Value As Object In Values
                     Cmd.Parameters.Add(New SqliteParameter() With {.Value = Value})
                 Next
                 Cmd.ExecuteNonQuery()
             End Using
         End Using
     End Sub
+
+    ''' <summary>
+    ''' 場所を1件登録する（到達日が Nothing なら未到達）
+    ''' </summary>
+    Public Sub AddPlace(ByVal Junle As Integer, ByVal No As Integer, ByVal Name As String, ByVal Pref As Integer, _
+                        Optional ByVal ArriveDate As Object = Nothing, Optional ByVal Y As Object = Nothing, Optional ByVal X As Object = Nothing)
+        Exec("INSERT INTO データ (ジャンル, No．, 名称, 都道府県, 到達, 到達日, 緯度, 経度) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", _
+             Junle, No, Name, Pref, ArriveDate IsNot Nothing, If(ArriveDate, DBNull.Value), If(Y, DBNull.Value), If(X, DBNull.Value))
+    End Sub
+
+    ''' <summary>
+    ''' 写真ファイルを作る
+    ''' </summary>
+    Public Function NewPhoto(ByVal Fill As Color) As String
+        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Using Photo As New Bitmap(40, 30)
+            Graphics.FromImage(Photo).Clear(Fill)
+            Photo.Save(Path, Imaging.ImageFormat.Png)
+        End Using
+        Return Path
+    End Function
 
     ''' <summary>
     ''' 登録済みの場所（都道府県を指定しなければジャンルの全件）
@@ -66,8 +86,8 @@ Friend Module TestHelper
     ''' <summary>
     ''' 利用者の操作と同じイベントを起こす（OnClick, OnMouseDown など）
     ''' </summary>
-    Public Sub Raise(ByVal Target As Control, ByVal Method As String, Optional ByVal e As EventArgs = Nothing)
-        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {If(e, EventArgs.Empty)})
+    Public Sub Raise(ByVal Target As Object, ByVal Method As String, Optional ByVal e As EventArgs = Nothing)
+        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>
@@ -121,12 +141,32 @@ Friend Class Modal
                End Sub)
     End Sub
 
-    Public Shared Sub Verify()
-        Dim Waiting As Integer = Timers.Count
+    ''' <summary>
+    ''' ファイル選択画面でファイルを選ぶ
+    ''' </summary>
+    Public Shared Sub ChooseFile(ByVal Path As String)
+        Expect(Function(F) F.GetType().Name = "DialogForm", _
+               Sub(F)
+                   Dim Dialog As Object = F.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+                   Dim Find = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+                   DirectCast(Find("fileNameComboBox"), ComboBox).Text = Path
+                   DirectCast(Find("openSaveButton"), Button).PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' まだ開いていない画面を待つのをやめ、開かなかった数を返す
+    ''' </summary>
+    Public Shared Function Forget() As Integer
+        Forget = Timers.Count
         For Each Tm As Timer In Timers
             Tm.Dispose()
         Next
         Timers.Clear()
+    End Function
+
+    Public Shared Sub Verify()
+        Dim Waiting As Integer = Forget()
         Dim ex As Exception = Failure
         Failure = Nothing
         If Waiting > 0 Then Throw New Exception("待っていた画面が開きませんでした")
