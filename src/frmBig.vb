@@ -15,9 +15,11 @@ Public Class frmBig
 
         'ヘッダ表示
         lblName.Text = "No." & vrow.Cells("No．").Value & " " & vrow.Cells("名称").Value
-        ' A null address leaves the designer text "lblAddress" showing in the label.
+        ' A null address hides the label, so its designer text never shows.
         If IsDBNull(vrow.Cells("住所").Value) = False Then                  '住所がnullでなければ
             lblAddress.Text = vrow.Cells("住所").Value
+        Else
+            lblAddress.Visible = False
         End If
 
         '到達と到達日

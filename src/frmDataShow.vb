@@ -153,6 +153,8 @@ Public Class frmDataShow
         Dim Row As DataRow = CRowView.Row
         'アップデートに更新
         Data_Update(Row, False)
+        ' Mono の一覧は値が変わっても列幅を合わせ直さないため、ここで合わせる
+        dgvMain.AutoResizeColumns()
 
         lblName.Text = "『" & txtName.Text & "』"
     End Sub
@@ -203,6 +205,7 @@ Public Class frmDataShow
         Data_Update(Row, True)
         'TBLに中身(Row)を追加
         TBL.Rows.Add(Row)
+        dgvMain.AutoResizeColumns()
 
         TBLView.Sort = "No．"
 

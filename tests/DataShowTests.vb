@@ -250,6 +250,7 @@ Public Class DataShowTests
             Sub(F)
                 Assert.False(F.picArrive.Visible)
                 Assert.False(F.lblArrive.Visible)
+                Assert.False(F.lblAddress.Visible)
             End Sub)
         Frm.btnBig.PerformClick()
         Frm.Close()
