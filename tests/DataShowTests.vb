@@ -46,7 +46,6 @@ Public Class DataShowTests
         Sel.Show()
         Modal.Expect(Of frmDataShow)(
             Sub(F)
-                Pump(Function() CBool(Field(F, "_Loaded")))
                 Assert.Equal("城", F.Text)
                 Assert.Equal(New String() {"No．", "名称", "到達", "住所"}, F.dgvMain.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.Name))
                 Assert.Equal(New String() {"江戸城"}, Names(F))
@@ -63,7 +62,7 @@ Public Class DataShowTests
                 F.cboPref2.SelectedValue = 27L
                 F.btnAdd.PerformClick()
                 Modal.Answer(DialogResult.Yes)
-            End Sub)
+            End Sub, Function(F) CBool(Field(F, "_Loaded")))
         Sel.btnOk.PerformClick()
         Assert.True(Sel.lblPref27.Enabled)
         Assert.Equal(Color.Moccasin, Sel.lblPref27.BackColor)

@@ -23,7 +23,7 @@ Public Class MapTests
     ''' テスト用の地図ファイルを書き、その都道府県を選ぶ
     ''' </summary>
     Private Sub UseTestMap()
-        MAP_PATH = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N")) & IO.Path.DirectorySeparatorChar
+        MAP_PATH = NewPath("") & IO.Path.DirectorySeparatorChar
         SELECTED_MAP = "テスト県"
         Dim Folder As String = IO.Directory.CreateDirectory(MAP_PATH & SELECTED_MAP).FullName
         Dim Files As New Dictionary(Of String, String) From {
@@ -69,7 +69,6 @@ Public Class MapTests
         Sel.Show()
         Modal.Expect(Of frmMain)(
             Sub(F)
-                Pump(Function() Not F.ProgressBar.Visible)
                 Assert.Equal("東京都", F.Text)
                 Assert.False(F.lblLoad.Visible)
                 Assert.Equal(New String() {"江戸城", "八王子城"}, F.dgvMain.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("名称").Value)))
@@ -78,7 +77,7 @@ Public Class MapTests
                 Assert.InRange(Marker.Left, 0, 500)
                 Assert.InRange(Marker.Top, 0, 500)
                 Assert.False(F.lblComplete.Visible)
-            End Sub)
+            End Sub, Function(F) Not F.ProgressBar.Visible)
         Raise(Sel.lblPref13, "OnClick")
         Sel.Close()
     End Sub

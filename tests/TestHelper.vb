@@ -9,10 +9,28 @@ Imports Mono.Data.Sqlite
 Friend Module TestHelper
 
     ''' <summary>
+    ''' テストが作るファイルの置き場（実行ごとに作り直す。写真を選ぶ画面が読むフォルダを小さく保つ）
+    ''' </summary>
+    Public ReadOnly Work As String = NewWork()
+
+    Private Function NewWork() As String
+        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), "WindowsApplication1.Tests")
+        If IO.Directory.Exists(Path) Then IO.Directory.Delete(Path, True)
+        Return IO.Directory.CreateDirectory(Path).FullName
+    End Function
+
+    ''' <summary>
+    ''' 置き場の中の新しい名前
+    ''' </summary>
+    Public Function NewPath(ByVal Extension As String) As String
+        Return IO.Path.Combine(Work, Guid.NewGuid().ToString("N") & Extension)
+    End Function
+
+    ''' <summary>
     ''' Database.sql から作った新しいデータベースを MDB_FILE にする
     ''' </summary>
     Public Sub UseNewDatabase()
-        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".db")
+        Dim Path As String = NewPath(".db")
         Using Cn As New SqliteConnection("Data Source=" & Path)
             Cn.Open()
             Using Cmd As SqliteCommand = Cn.CreateCommand()
@@ -21,6 +39,7 @@ Friend Module TestHelper
             End Using
         End Using
         MDB_FILE = Path
+        Modal.Forget()
     End Sub
 
     ''' <summary>
@@ -52,7 +71,7 @@ Friend Module TestHelper
     ''' 写真ファイルを作る
     ''' </summary>
     Public Function NewPhoto(ByVal Fill As Color) As String
-        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Dim Path As String = NewPath(".png")
         Using Photo As New Bitmap(40, 30)
             Graphics.FromImage(Photo).Clear(Fill)
             Photo.Save(Path, Imaging.ImageFormat.Png)
@@ -106,15 +125,26 @@ Friend Class Modal
     Private Shared Failure As Exception
     Private Shared ReadOnly Timers As New List(Of Timer)
 
-    Public Shared Sub Expect(ByVal Match As Func(Of Form, Boolean), ByVal Check As Action(Of Form))
+    ''' <summary>
+    ''' 画面の処理中の例外を、Mono の例外画面を出さずに覚える
+    ''' </summary>
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(sender, e) If Failure Is Nothing Then Failure = e.Exception
+    End Sub
+
+    ''' <summary>
+    ''' 画面が出て Ready になってから Check を行う。画面を出す途中で画面の処理を進めないよう、Check の中では待たない
+    ''' </summary>
+    Public Shared Sub Expect(ByVal Match As Func(Of Form, Boolean), ByVal Check As Action(Of Form), Optional ByVal Ready As Func(Of Form, Boolean) = Nothing)
         Dim Tm As New Timer With {.Interval = 50}
+        Dim Seen As Integer = 0
         AddHandler Tm.Tick, _
             Sub()
                 Dim Found As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible AndAlso Match(F))
-                If Found Is Nothing Then Return
+                Seen = If(Found Is Nothing, 0, Seen + 1)
+                If Seen < 3 OrElse (Ready IsNot Nothing AndAlso Not Ready(Found)) Then Return
                 Tm.Stop()
                 Timers.Remove(Tm)
-                Application.DoEvents()
                 Try
                     Check(Found)
                 Catch ex As Exception
@@ -126,8 +156,8 @@ Friend Class Modal
         Tm.Start()
     End Sub
 
-    Public Shared Sub Expect(Of T As Form)(ByVal Check As Action(Of T))
-        Expect(Function(F) TypeOf F Is T, Sub(F) Check(DirectCast(F, T)))
+    Public Shared Sub Expect(Of T As Form)(ByVal Check As Action(Of T), Optional ByVal Ready As Func(Of T, Boolean) = Nothing)
+        Expect(Function(F) TypeOf F Is T, Sub(F) Check(DirectCast(F, T)), If(Ready Is Nothing, Nothing, Function(F) Ready(DirectCast(F, T))))
     End Sub
 
     ''' <summary>
@@ -142,16 +172,24 @@ Friend Class Modal
     End Sub
 
     ''' <summary>
-    ''' ファイル選択画面でファイルを選ぶ
+    ''' ファイル選択画面でファイルを選ぶ（画面がフォルダを読み終えるまで受け付けないことがあるため、閉じるまで繰り返す）
     ''' </summary>
     Public Shared Sub ChooseFile(ByVal Path As String)
-        Expect(Function(F) F.GetType().Name = "DialogForm", _
-               Sub(F)
-                   Dim Dialog As Object = F.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
-                   Dim Find = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
-                   DirectCast(Find("fileNameComboBox"), ComboBox).Text = Path
-                   DirectCast(Find("openSaveButton"), Button).PerformClick()
-               End Sub)
+        Dim Tm As New Timer With {.Interval = 100}
+        Dim Seen As Integer = 0
+        AddHandler Tm.Tick, _
+            Sub()
+                Dim Found As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.Visible AndAlso F.GetType().Name = "DialogForm")
+                Seen = If(Found Is Nothing, 0, Seen + 1)
+                If Seen < 3 Then Return
+                Dim Dialog As Object = Found.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Found)
+                Dim Find = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+                DirectCast(Find("fileNameComboBox"), ComboBox).Text = Path
+                DirectCast(Find("openSaveButton"), Button).PerformClick()
+                If Found.DialogResult = DialogResult.OK Then Tm.Stop() : Timers.Remove(Tm)
+            End Sub
+        Timers.Add(Tm)
+        Tm.Start()
     End Sub
 
     ''' <summary>
