@@ -386,31 +386,15 @@ Partial Public Class frmMain
     Private Sub LineData_Change(ByVal Ratio As Integer)
         Dim intCnt As Integer
 
-        For intCnt = 0 To Line.Length - 1
-            AllLineData(Ratio).Add(ToPoints(Line(intCnt), Ratio))
-            BarCnt += 1
-            ProgressBar.Value = BarCnt
-        Next
-        For intCnt = 0 To Lrr.Length - 1
-            AllLrrData(Ratio).Add(ToPoints(Lrr(intCnt), Ratio))
-            BarCnt += 1
-            ProgressBar.Value = BarCnt
-        Next
-        For intCnt = 0 To Lst.Length - 1
-            AllLstData(Ratio).Add(ToPoints(Lst(intCnt), Ratio))
-            BarCnt += 1
-            ProgressBar.Value = BarCnt
-        Next
+        AddLines(AllLineData(Ratio), Line, Ratio)
+        AddLines(AllLrrData(Ratio), Lrr, Ratio)
+        AddLines(AllLstData(Ratio), Lst, Ratio)
         For intCnt = 0 To St_X.Length - 1
             AllStData(Ratio).Add(ToPoint(CSng(St_X(intCnt)), CSng(St_Y(intCnt)), Ratio))
             BarCnt += 1
             ProgressBar.Value = BarCnt
         Next
-        For intCnt = 0 To Road.Length - 1
-            AllRoadData(Ratio).Add(ToPoints(Road(intCnt), Ratio))
-            BarCnt += 1
-            ProgressBar.Value = BarCnt
-        Next
+        AddLines(AllRoadData(Ratio), Road, Ratio)
 
         ' 目標は Data_Init と同じ DataView の行順に置く。座標のない場所も枠を残し、地図の外に置く
         Dim DV As DataView = CType(Me.Tag, DataTable).DefaultView
@@ -424,6 +408,17 @@ Partial Public Class frmMain
 
         Calc_Point(Ratio) = True
 
+    End Sub
+
+    ''' <summary>
+    ''' 線の一覧を点列にして加える（1本ごとに読込バーを進める）
+    ''' </summary>
+    Private Sub AddLines(ByVal Target As ArrayList, ByVal Data As String(), ByVal Ratio As Integer)
+        For Each Item As String In Data
+            Target.Add(ToPoints(Item, Ratio))
+            BarCnt += 1
+            ProgressBar.Value = BarCnt
+        Next
     End Sub
 
     ''' <summary>
