@@ -133,27 +133,41 @@ Friend Class Modal
     End Sub
 
     ''' <summary>
-    ''' 画面が出て Ready になってから Check を行う。画面を出す途中で画面の処理を進めないよう、Check の中では待たない
+    ''' Match する画面が続けて見えてから Act を行う。Act の間はタイマーを止め、Act が False なら次の Tick でやり直す
     ''' </summary>
-    Public Shared Sub Expect(ByVal Match As Func(Of Form, Boolean), ByVal Check As Action(Of Form), Optional ByVal Ready As Func(Of Form, Boolean) = Nothing)
-        Dim Tm As New Timer With {.Interval = 50}
+    Private Shared Sub Watch(ByVal Match As Func(Of Form, Boolean), ByVal Act As Func(Of Form, Boolean), ByVal Interval As Integer)
+        Dim Tm As New Timer With {.Interval = Interval}
         Dim Seen As Integer = 0
         AddHandler Tm.Tick, _
             Sub()
                 Dim Found As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible AndAlso Match(F))
                 Seen = If(Found Is Nothing, 0, Seen + 1)
-                If Seen < 3 OrElse (Ready IsNot Nothing AndAlso Not Ready(Found)) Then Return
+                If Seen < 3 Then Return
                 Tm.Stop()
                 Timers.Remove(Tm)
-                Try
-                    Check(Found)
-                Catch ex As Exception
-                    If Failure Is Nothing Then Failure = ex
-                End Try
-                If Not Found.IsDisposed AndAlso Found.Visible Then Found.Close()
+                If Act(Found) Then Return
+                Timers.Add(Tm)
+                Tm.Start()
             End Sub
         Timers.Add(Tm)
         Tm.Start()
+    End Sub
+
+    ''' <summary>
+    ''' 画面が出て Ready になってから Check を行う。画面を出す途中で画面の処理を進めないよう、Check の中では待たない
+    ''' </summary>
+    Public Shared Sub Expect(ByVal Match As Func(Of Form, Boolean), ByVal Check As Action(Of Form), Optional ByVal Ready As Func(Of Form, Boolean) = Nothing)
+        Watch(Match, _
+              Function(Found)
+                  If Ready IsNot Nothing AndAlso Not Ready(Found) Then Return False
+                  Try
+                      Check(Found)
+                  Catch ex As Exception
+                      If Failure Is Nothing Then Failure = ex
+                  End Try
+                  If Not Found.IsDisposed AndAlso Found.Visible Then Found.Close()
+                  Return True
+              End Function, 50)
     End Sub
 
     Public Shared Sub Expect(Of T As Form)(ByVal Check As Action(Of T), Optional ByVal Ready As Func(Of T, Boolean) = Nothing)
@@ -175,21 +189,14 @@ Friend Class Modal
     ''' ファイル選択画面でファイルを選ぶ（画面がフォルダを読み終えるまで受け付けないことがあるため、閉じるまで繰り返す）
     ''' </summary>
     Public Shared Sub ChooseFile(ByVal Path As String)
-        Dim Tm As New Timer With {.Interval = 100}
-        Dim Seen As Integer = 0
-        AddHandler Tm.Tick, _
-            Sub()
-                Dim Found As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.Visible AndAlso F.GetType().Name = "DialogForm")
-                Seen = If(Found Is Nothing, 0, Seen + 1)
-                If Seen < 3 Then Return
-                Dim Dialog As Object = Found.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Found)
-                Dim Find = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
-                DirectCast(Find("fileNameComboBox"), ComboBox).Text = Path
-                DirectCast(Find("openSaveButton"), Button).PerformClick()
-                If Found.DialogResult = DialogResult.OK Then Tm.Stop() : Timers.Remove(Tm)
-            End Sub
-        Timers.Add(Tm)
-        Tm.Start()
+        Watch(Function(F) F.GetType().Name = "DialogForm", _
+              Function(Found)
+                  Dim Dialog As Object = Found.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Found)
+                  Dim Find = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+                  DirectCast(Find("fileNameComboBox"), ComboBox).Text = Path
+                  DirectCast(Find("openSaveButton"), Button).PerformClick()
+                  Return Found.DialogResult = DialogResult.OK
+              End Function, 100)
     End Sub
 
     ''' <summary>
