@@ -342,8 +342,11 @@ Public Class frmDataShow
 
         ' Deleting the bound row's view marks its DataRow as Deleted, as the grid's RemoveAt does on
         ' Windows (Mono's RemoveAt leaves the data source as it is). The database row is deleted
-        ' only when changes are saved at closing.
+        ' only when changes are saved at closing. Cell_Event stays off while the grid drops the row,
+        ' since Mono raises CellEnter for a row that no longer has a bound item.
+        _Loaded = False
         CType(dgvMain.Rows(Num).DataBoundItem, DataRowView).Delete()
+        _Loaded = True
         ActiveData_Show()
 
     End Sub
