@@ -396,13 +396,14 @@ Partial Public Class frmMain
         Next
         AddLines(AllRoadData(Ratio), Road, Ratio)
 
-        ' 目標は Data_Init と同じ DataView の行順に置く。座標のない場所も枠を残し、地図の外に置く
-        Dim DV As DataView = CType(Me.Tag, DataTable).DefaultView
-        For intCnt = 0 To DV.Count - 1
-            If IsDBNull(DV(intCnt)("経度")) OrElse IsDBNull(DV(intCnt)("緯度")) Then
+        ' 目標は picTargets の順（Tag が場所の ID）に置く。一覧の並べ替えで DataView の行順が変わっても
+        ' i 番目の点は picTarget i の場所になる。座標のない場所も枠を残し、地図の外に置く
+        For Each Pic As PictureBox In picTargets
+            Dim Row As DataRow = CType(Me.Tag, DataTable).Select("ID = " & Pic.Tag)(0)
+            If IsDBNull(Row("経度")) OrElse IsDBNull(Row("緯度")) Then
                 AllTargetData(Ratio).Add(New Point(-BASE_WH, -BASE_WH))
             Else
-                AllTargetData(Ratio).Add(ToPoint(CSng(DV(intCnt)("経度")), CSng(DV(intCnt)("緯度")), Ratio))
+                AllTargetData(Ratio).Add(ToPoint(CSng(Row("経度")), CSng(Row("緯度")), Ratio))
             End If
         Next
 

@@ -208,6 +208,22 @@ Public Class MapTests
         Frm.btnBig.PerformClick()
         Modal.Verify()
         Assert.Equal("No.1 江戸城", Shown)
+
+        ' 名称で並べ替えた（2度目で降順）後に初めての倍率にしても、各目標は自分の場所に立つ
+        Dim Header As New DataGridViewCellMouseEventArgs(Frm.dgvMain.Columns("名称").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Raise(Frm.dgvMain, "OnColumnHeaderMouseClick", Header)
+        Raise(Frm.dgvMain, "OnColumnHeaderMouseClick", Header)
+        Assert.Equal("八王子城", Frm.dgvMain.Rows(0).Cells("名称").Value)
+        Zoom(Frm, 2)
+        Dim X1 As Double = Field(Frm, "X1"), Y1 As Double = Field(Frm, "Y1")
+        Dim EW As Double = Field(Frm, "EW_Width"), NS As Double = Field(Frm, "NS_Height")
+        For Each Row As DataGridViewRow In Frm.dgvMain.Rows
+            Frm.dgvMain.CurrentCell = Row.Cells("名称")
+            Dim Lit As Control = Frm.picMap.Controls.Cast(Of Control)().Single(Function(c) c.BackColor = Color.Yellow)
+            Assert.Equal(New Point(CInt((Row.Cells("経度").Value - X1) / EW * 1000), CInt((Y1 - Row.Cells("緯度").Value) / NS * 1000)), New Point(Lit.Left + Lit.Width \ 2, Lit.Top + Lit.Height \ 2))
+            Raise(Lit, "OnMouseHover")
+            Assert.Equal("『" & Row.Cells("名称").Value & "』", Frm.lblName.Text)
+        Next
         Frm.Close()
     End Sub
 
