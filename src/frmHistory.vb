@@ -36,12 +36,13 @@ Public Class frmHistory
                 lblTitle.Text = "まだ1ヶ所も制覇していません！"
             ' Case 0 is tested first, so an empty table shows the "none reached" title and never
             ' sets Complete.
-            Case dt.Rows.Count
-                lblTitle.Text = "全 " & dt.Rows.Count & "ヶ所 完全制覇！！"
+            ' 全体の数は Select() の行（一覧で抹消した保存前の行は含まない）で数える
+            Case dt.Select().Length
+                lblTitle.Text = "全 " & dt.Select().Length & "ヶ所 完全制覇！！"
                 Complete = True
             Case Else
                 lblTitle.Text = dv.Count & "ヶ所 制覇！　残り " & _
-                                dt.Rows.Count - dv.Count & "ヶ所"
+                                dt.Select().Length - dv.Count & "ヶ所"
         End Select
 
     End Sub
@@ -268,6 +269,8 @@ Public Class frmHistory
             Dim Late As DateTime     '一番遅い到達日
             Dim flag As Boolean = True
             For i As Integer = 0 To dt.Rows.Count - 1
+                '抹消した行は読めないため飛ばす
+                If dt.Rows(i).RowState = DataRowState.Deleted Then Continue For
                 If Not IsDBNull(dt.Rows(i).Item("到達日")) Then
                     If flag Then
                         Early = CDate(dt.Rows(i).Item("到達日"))

@@ -284,10 +284,11 @@ Public Class DataShowTests
         AddPlace(1, 2, "江戸城", 13, #5/3/2024#)
         AddPlace(1, 1, "水戸城", 8, #5/1/2024#)
         AddPlace(1, 3, "八王子城", 13)
+        AddPlace(1, 4, "滝山城", 13)
         Dim Frm As frmDataShow = OpenList()
         Dim Rows As Integer = History(Frm,
             Sub(F, Show)
-                Assert.Equal("2ヶ所 制覇！　残り 1ヶ所", F.lblTitle.Text)
+                Assert.Equal("2ヶ所 制覇！　残り 2ヶ所", F.lblTitle.Text)
                 Assert.Equal(New String() {"No.1 水戸城" & vbCrLf & "　茨城県　　2024年5月1日(水)", "No.2 江戸城" & vbCrLf & "　東京都　　2024年5月3日(金)", "茨城県 制覇！"}, Show("No．", False))
                 Assert.Equal(New String() {"茨城県", "No.1 水戸城" & vbCrLf & "　2024年5月1日(水)", "東京都", "No.2 江戸城" & vbCrLf & "　2024年5月3日(金)", "茨城県 制覇！"}, Show("都道府県", False))
                 Dim Credits As String() = Show("到達日", True)
@@ -299,10 +300,15 @@ Public Class DataShowTests
                 Loop
                 Assert.True(F.pnlScroll.Bottom < 0)
             End Sub)
-        Assert.Equal(3, Rows)
+        Assert.Equal(4, Rows)
 
-        ' 全て到達すれば完全制覇と、両端の日を含めた期間
-        Frm.dgvMain.CurrentCell = Frm.dgvMain.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("名称").Value = "八王子城").Cells("名称")
+        ' 抹消した場所は数えず、残りが全て到達すれば完全制覇と、両端の日を含めた期間
+        Dim Choose = Sub(Name As String) Frm.dgvMain.CurrentCell = Frm.dgvMain.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("名称").Value = Name).Cells("名称")
+        Choose("滝山城")
+        Modal.Answer(DialogResult.Yes)
+        Frm.btnDelete.PerformClick()
+        Modal.Verify()
+        Choose("八王子城")
         Frm.chkArrive.Checked = True
         Frm.txtArriveDate.Text = "2024/5/2"
         Frm.btnModify.PerformClick()
