@@ -14,6 +14,7 @@ Public Class frmHistory
         Dim dv As DataView '到達データセット用
         Dim Filter As String '抽出条件
         Dim DB As frmDataShow 'データ表示フォーム
+        Dim AllCount As Integer '全体の数（一覧で抹消した保存前の行は含まない）
 
         'スクロールバーの幅をフォームの幅に合わせる
         pnlScroll.Width = Me.ClientSize.Width - 50
@@ -31,18 +32,18 @@ Public Class frmHistory
         dv = dt.DefaultView
         Filter = "到達 = True"
         dv.RowFilter = Filter
+        AllCount = dt.Select().Length
         Select Case dv.Count
             Case 0
                 lblTitle.Text = "まだ1ヶ所も制覇していません！"
             ' Case 0 is tested first, so an empty table shows the "none reached" title and never
             ' sets Complete.
-            ' 全体の数は Select() の行（一覧で抹消した保存前の行は含まない）で数える
-            Case dt.Select().Length
-                lblTitle.Text = "全 " & dt.Select().Length & "ヶ所 完全制覇！！"
+            Case AllCount
+                lblTitle.Text = "全 " & AllCount & "ヶ所 完全制覇！！"
                 Complete = True
             Case Else
                 lblTitle.Text = dv.Count & "ヶ所 制覇！　残り " & _
-                                dt.Select().Length - dv.Count & "ヶ所"
+                                AllCount - dv.Count & "ヶ所"
         End Select
 
     End Sub
