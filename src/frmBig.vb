@@ -81,6 +81,20 @@ Public Class frmBig
     End Sub
 
     '******************************************************************************
+    '機能：フォームクローズ時処理（読み込んだ写真を解放）
+    '引数：sender   As System.Object   : イベント発生源
+    '      e        As System.Windows.Forms.FormClosedEventArgs: イベントデータ
+    '戻値：なし
+    '******************************************************************************
+    Private Sub frmBig_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        For Each pic As PictureBox In New PictureBox() {picPicture1, picPicture2, picPicture3}
+            Dim Old As Image = pic.Image
+            pic.Image = Nothing
+            If Old IsNot Nothing Then Old.Dispose()
+        Next
+    End Sub
+
+    '******************************************************************************
     '機能：写真クリック時処理
     '引数：sender   As System.Object   : イベント発生源
     '      e        As System.EventArgs: イベントデータ
@@ -96,6 +110,7 @@ Public Class frmBig
         ' The viewer gets the same Image instance this form shows, passed through Tag.
         frm.Tag = CType(sender, PictureBox).Image
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 

@@ -567,6 +567,8 @@ Public Class frmDataShow
             txtBikou2.Text = dgvMain.Rows(e.RowIndex).Cells("備考2").Value
         End If
 
+        '前の写真（読み込み直した後で解放する）
+        Dim OldImages As Image() = {picPicture1.Image, picPicture2.Image, picPicture3.Image}
         s_path = ""
         If IsDBNull(dgvMain.Rows(e.RowIndex).Cells("写真1").Value) Then
             picPicture1.Tag = ""
@@ -625,6 +627,9 @@ Public Class frmDataShow
                 btn_picCls3.Enabled = False
             End If
         End If
+        For Each Old As Image In OldImages
+            If Old IsNot Nothing Then Old.Dispose()
+        Next
 
         lblName.Text = "『" & dgvMain.CurrentRow.Cells("名称").Value & "』"
 
@@ -657,7 +662,9 @@ Public Class frmDataShow
 
             pic = CType(SplitContainer1.Panel2.Controls("picPicture" & n_Number), PictureBox)
 
+            Dim Old As Image = pic.Image '前の写真（差し替えてから解放）
             pic.Image = System.Drawing.Bitmap.FromFile(OpenFileDialog.FileName)
+            If Old IsNot Nothing Then Old.Dispose()
             pic.Tag = OpenFileDialog.FileName
             btn.Enabled = True
 

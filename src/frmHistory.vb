@@ -27,9 +27,9 @@ Public Class frmHistory
         '到達データセットの作成
         DB = DirectCast(Me.Owner, frmDataShow)
         ' Owner must be a frmDataShow whose grid is bound to a DataTable, or the casts throw.
-        ' RowFilter acts on that table's shared default view.
+        ' RowFilter acts on a view of its own, so the list keeps its rows, order and current row.
         dt = DirectCast(DB.dgvMain.DataSource, DataTable)
-        dv = dt.DefaultView
+        dv = New DataView(dt)
         Filter = "到達 = True"
         dv.RowFilter = Filter
         AllCount = dt.Select().Length
@@ -77,7 +77,7 @@ Public Class frmHistory
 
         DB = DirectCast(Me.Owner, frmDataShow)
         dt = DirectCast(DB.dgvMain.DataSource, DataTable)
-        dv = dt.DefaultView
+        dv = New DataView(dt)
 
         'フォームの初期設定
         pnlScreen.AutoScroll = False
@@ -96,10 +96,13 @@ Public Class frmHistory
         pnlScreen.AutoScroll = Not Scroll
 
         'スクロール・パネル上のすべてのコントロールを削除
+        Dim OldFonts As New List(Of Font) '前回のフォント（ラベルを削除してから解放）
         For i As Integer = pnlScroll.Controls.Count - 1 To 0 Step -1
-            ' Removing from the end keeps the remaining indices valid.
-            pnlScroll.Controls.RemoveAt(i)
+            ' Removing from the end keeps the remaining indices valid. Dispose also removes it.
+            OldFonts.Add(pnlScroll.Controls(i).Font)
+            pnlScroll.Controls(i).Dispose()
         Next
+        OldFonts.ForEach(Sub(f) f.Dispose())
 
         Cn.Open()
 

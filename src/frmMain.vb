@@ -484,7 +484,9 @@ Partial Public Class frmMain
             ' Hidden while drawing. Callers show it again afterwards, through Set_Station or
             ' btnRedraw_Click, so Map_Paint must not be the last step.
             .Visible = False
+            Dim OldMap As Image = .BackgroundImage '前の地図（差し替えてから解放）
             .BackgroundImage = New Bitmap(.Width, .Height)
+            If OldMap IsNot Nothing Then OldMap.Dispose()
             Paint = Graphics.FromImage(.BackgroundImage)
         End With
 
@@ -493,6 +495,7 @@ Partial Public Class frmMain
         For intCnt = 0 To AllLineData(Ratio).Count - 1
             Paint.DrawLines(LinePen, AllLineData(Ratio).Item(intCnt))
         Next
+        LinePen.Dispose()
 
         If chkTrain.Checked Then
             Dim LrrPen As New Pen(Color.Black, 3)
@@ -515,6 +518,9 @@ Partial Public Class frmMain
                 ProgressBar.Value = BarCnt
                 Paint.DrawLines(LstPen, AllLstData(Ratio).Item(intCnt))
             Next
+            LrrPen.Dispose()
+            LrrPen2.Dispose()
+            LstPen.Dispose()
         End If
 
         If chkRoad.Checked Then
@@ -533,6 +539,9 @@ Partial Public Class frmMain
                 Else
                     Paint.DrawLines(RoadPen(3), AllRoadData(Ratio).Item(intCnt))
                 End If
+            Next
+            For intCnt = 1 To 3
+                RoadPen(intCnt).Dispose()
             Next
         End If
 

@@ -299,7 +299,10 @@ Public Class DataShowTests
                     Raise(F.Timer, "OnTick")
                 Loop
                 Assert.True(F.pnlScroll.Bottom < 0)
+                Assert.Equal(4, Frm.dgvMain.Rows.Count)
             End Sub)
+        ' 履歴の抽出と並び替えは一覧に残らない
+        Assert.Equal(New String() {"水戸城", "江戸城", "八王子城", "滝山城"}, Names(Frm))
         Assert.Equal(4, Rows)
 
         ' 抹消した場所は数えず、残りが全て到達すれば完全制覇と、両端の日を含めた期間
