@@ -698,6 +698,7 @@ Public Class frmDataShow
             ' frmBig receives the current grid row through Tag.
             frm.Tag = dgvMain.CurrentRow
             frm.ShowDialog()
+            frm.Dispose()
         End If
 
     End Sub
