@@ -654,11 +654,10 @@ Partial Public Class frmMain
         Else
             ' Shifting by half the growth keeps the old map's centre at the same screen point.
             ' From ratio 1 to 3 the map grows by 1000 and moves 500 up and left.
-            picMap.Location = New Point(picMap.Left - ((MAX_WH - MotoRatio) / 2 * 500), _
-                                        picMap.Top - ((MAX_WH - MotoRatio) / 2 * 500))
+            picMap.Location = New Point(picMap.Left - ((MAX_WH - MotoRatio) / 2 * BASE_WH), _
+                                        picMap.Top - ((MAX_WH - MotoRatio) / 2 * BASE_WH))
         End If
 
-        intCnt = 0
         intCnt = lblStations.Count
         ' Counts for building point lists are added only when this ratio's lists have not been
         ' built yet.
