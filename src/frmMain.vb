@@ -637,31 +637,31 @@ Partial Public Class frmMain
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub trbZoom_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trbZoom.MouseUp
-        Dim MAX_WH = trbZoom.Value
+        Dim Ratio = trbZoom.Value
         Dim intCnt As Integer
 
         ' Releasing the slider on the current ratio skips the rebuild and redraw.
-        If MotoRatio = MAX_WH Then
+        If MotoRatio = Ratio Then
             Exit Sub
         End If
 
         ' Each zoom step adds BASE_WH pixels per side, so ratio 3 gives a 1500 × 1500 map.
-        picMap.Size = New Size(MAX_WH * BASE_WH, MAX_WH * BASE_WH)
+        picMap.Size = New Size(Ratio * BASE_WH, Ratio * BASE_WH)
 
         ' At ratio 1 the map is the panel's size, so it returns to the origin.
-        If MAX_WH = 1 Then
+        If Ratio = 1 Then
             picMap.Location = New Point(0, 0)
         Else
             ' Shifting by half the growth keeps the old map's centre at the same screen point.
             ' From ratio 1 to 3 the map grows by 1000 and moves 500 up and left.
-            picMap.Location = New Point(picMap.Left - ((MAX_WH - MotoRatio) / 2 * BASE_WH), _
-                                        picMap.Top - ((MAX_WH - MotoRatio) / 2 * BASE_WH))
+            picMap.Location = New Point(picMap.Left - ((Ratio - MotoRatio) / 2 * BASE_WH), _
+                                        picMap.Top - ((Ratio - MotoRatio) / 2 * BASE_WH))
         End If
 
         intCnt = lblStations.Count
         ' Counts for building point lists are added only when this ratio's lists have not been
         ' built yet.
-        If Calc_Point(MAX_WH) = False Then
+        If Calc_Point(Ratio) = False Then
             intCnt += _
             Line.Length + _
             Lrr.Length + _
@@ -680,14 +680,14 @@ Partial Public Class frmMain
         ProgressBar.Minimum = 0
         ProgressBar.Maximum = intCnt
         ProgressBar.Visible = True
-        If Calc_Point(MAX_WH) = False Then
-            LineData_Change(MAX_WH)
+        If Calc_Point(Ratio) = False Then
+            LineData_Change(Ratio)
         End If
-        Map_Paint(MAX_WH)
-        Set_Station(MAX_WH)
+        Map_Paint(Ratio)
+        Set_Station(Ratio)
         ProgressBar.Visible = False
 
-        MotoRatio = MAX_WH
+        MotoRatio = Ratio
         SelectNextControl(ActiveControl, True, True, True, True)
 
     End Sub
