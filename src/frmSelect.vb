@@ -71,7 +71,7 @@ Public Class frmSelect
         "Data Source=" & MDB_FILE)
 
         Dim Cmd As System.Data.OleDb.OleDbCommand = Cn.CreateCommand
-        Dim Da As Object = New System.Data.OleDb.OleDbDataAdapter(Cmd)
+        Dim Da As New System.Data.OleDb.OleDbDataAdapter(Cmd)
 
         Dim Dt As New System.Data.DataTable
 
@@ -111,7 +111,7 @@ Public Class frmSelect
         "Data Source=" & MDB_FILE)
 
         Dim Cmd As System.Data.OleDb.OleDbCommand = Cn.CreateCommand
-        Dim Da As Object = New System.Data.OleDb.OleDbDataAdapter(Cmd)
+        Dim Da As New System.Data.OleDb.OleDbDataAdapter(Cmd)
 
         Dim Dt As New System.Data.DataTable
 
