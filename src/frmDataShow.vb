@@ -754,7 +754,7 @@ Public Class frmDataShow
         Dim intDeg As Integer
         Dim intMin As Integer
         Dim intSec As Integer
-        Dim sngCoordinate As Double
+        Dim dblCoordinate As Double
 
         Dim tary As String()
 
@@ -775,8 +775,8 @@ Public Class frmDataShow
         ' Conversion to Integer rounds fractional seconds to whole seconds.
         intSec = CType(txt, Integer)
 
-        sngCoordinate = intDeg + (intMin + intSec / 60) / 60
+        dblCoordinate = intDeg + (intMin + intSec / 60) / 60
         ' Five decimal places keep the position to about a metre.
-        Return (Math.Round(sngCoordinate, 5).ToString())
+        Return (Math.Round(dblCoordinate, 5).ToString())
     End Function
 End Class
