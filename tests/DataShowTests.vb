@@ -1,5 +1,5 @@
 ''' <summary>
-''' 仕事3〜9：場所の一覧、詳細、到達履歴
+''' 場所の一覧、詳細、到達履歴
 ''' </summary>
 Public Class DataShowTests
     Implements IDisposable

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' 仕事10〜12：都道府県の地図
+''' 都道府県の地図
 ''' </summary>
 Public Class MapTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 ''' <summary>
-''' 仕事1・2：起動と選択画面
+''' 起動と選択画面
 ''' </summary>
 Public Class StartTests
     Implements IDisposable
