@@ -13,7 +13,7 @@ Public Class frmHistory
         Dim dt As DataTable '到達データセット用
         Dim dv As DataView '到達データセット用
         Dim Filter As String '抽出条件
-        Dim DB As frmDataShow 'データ表示フォーム
+        Dim Frm As frmDataShow 'データ表示フォーム
         Dim AllCount As Integer '全体の数（一覧で抹消した保存前の行は含まない）
 
         'スクロールバーの幅をフォームの幅に合わせる
@@ -25,10 +25,10 @@ Public Class frmHistory
         cboSort.SelectedIndex = 0
 
         '到達データセットの作成
-        DB = DirectCast(Me.Owner, frmDataShow)
+        Frm = DirectCast(Me.Owner, frmDataShow)
         ' Owner must be a frmDataShow whose grid is bound to a DataTable, or the casts throw.
         ' RowFilter acts on a view of its own, so the list keeps its rows, order and current row.
-        dt = DirectCast(DB.dgvMain.DataSource, DataTable)
+        dt = DirectCast(Frm.dgvMain.DataSource, DataTable)
         dv = New DataView(dt)
         Filter = "到達 = True"
         dv.RowFilter = Filter
@@ -62,7 +62,7 @@ Public Class frmHistory
         Dim Cn As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" & _
                                                         "Data Source=" & MDB_FILE)
         Dim Filter As String '抽出条件
-        Dim DB As frmDataShow 'データ表示フォーム
+        Dim Frm As frmDataShow 'データ表示フォーム
         Dim dt As DataTable '到達データセット用
         Dim dv As DataView '到達データセット用
         Dim fntSmall As Font
@@ -75,8 +75,8 @@ Public Class frmHistory
         fntLarge = New Font("ＭＳ Ｐ明朝", 18 * 2, FontStyle.Bold)
         fntBig = New Font("ＭＳ Ｐ明朝", 12 * 2, FontStyle.Bold)
 
-        DB = DirectCast(Me.Owner, frmDataShow)
-        dt = DirectCast(DB.dgvMain.DataSource, DataTable)
+        Frm = DirectCast(Me.Owner, frmDataShow)
+        dt = DirectCast(Frm.dgvMain.DataSource, DataTable)
         dv = New DataView(dt)
 
         'フォームの初期設定
